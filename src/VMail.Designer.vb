@@ -69,7 +69,7 @@ Partial Class VMail
         Me.SendBtn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.SendBtn.Font = New System.Drawing.Font("Calibri", 24.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SendBtn.ForeColor = System.Drawing.Color.Black
-        Me.SendBtn.Location = New System.Drawing.Point(880, -61)
+        Me.SendBtn.Location = New System.Drawing.Point(447, 35)
         Me.SendBtn.Name = "SendBtn"
         Me.SendBtn.Size = New System.Drawing.Size(160, 60)
         Me.SendBtn.TabIndex = 2
