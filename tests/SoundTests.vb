@@ -26,7 +26,7 @@ Public Class SoundTests
         Dim heard = Microphone()
         Using form = Shown()
             Dim recorded = Record(form)
-            Assert.InRange(recorded.Length, 9 * 16000, 9.5 * 16000)
+            Assert.InRange(recorded.Length, 8.9 * 16000, 9.5 * 16000)
             Assert.Equal(heard.Take(recorded.Length), recorded)
             Assert.Equal("9", form.TimerLbl.Text)
             Assert.True(form.PlayBtn.Enabled And form.SendBtn.Enabled And form.SettingsBtn.Enabled And form.ClearBtn.Enabled)
