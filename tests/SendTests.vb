@@ -5,12 +5,12 @@ Public Class SendTests
     Shared ReadOnly Mail As String = Environment.GetEnvironmentVariable("VMAIL_SMTP_MAIL")
     Shared ReadOnly Recording As Byte() = Text.Encoding.ASCII.GetBytes("RIFF recorded voice").Concat(Enumerable.Range(0, 3000).Select(Function(i) CByte(i Mod 251))).ToArray()
 
-    ''' <summary>Saves the account, shows VMail, puts the recording in place, types the fields and presses Send.
-    ''' Returns the message box's text.</summary>
     Sub New()
         If Directory.Exists(Mail) Then Directory.Delete(Mail, True)
     End Sub
 
+    ''' <summary>Saves the account, shows VMail, puts the recording in place, types the fields and presses Send.
+    ''' Returns the message box's text.</summary>
     Shared Function Send(email As String, password As String, toAddress As String, body As String, Optional recorded As Boolean = True) As String
         Dim saved = VMail.My.MySettings.Default
         saved.Name = "Ann Lee" : saved.EMail = email : saved.Pass = password
