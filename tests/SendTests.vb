@@ -36,6 +36,7 @@ Public Class SendTests
         Assert.Matches("\r?\n\r?\nHello Bob\r?\n", message)
         Dim attached = Regex.Match(message, "filename=VMessage.wav\r?\n\r?\n([A-Za-z0-9+/=\r\n]+)").Groups(1).Value
         Assert.Equal(Recording, Convert.FromBase64String(attached))
+        File.WriteAllBytes("VMessage.wav", Recording) ' a new recording is saved over the one sent
     End Sub
 
     <Fact>
