@@ -52,6 +52,7 @@ Public Class SendTests
     Sub SendWithAWrongPasswordIsRefused()
         Assert.Equal("Verify parameters.", Send(Account, "wrong", "bob@example.com", "Hello Bob"))
         Assert.Empty(Stored())
+        File.WriteAllBytes("VMessage.wav", Recording) ' a new recording is saved over the one not sent
     End Sub
 
 End Class
