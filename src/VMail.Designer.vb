@@ -32,7 +32,7 @@ Partial Class VMail
         Me.PlayBtn = New System.Windows.Forms.Button()
         Me.ClearBtn = New System.Windows.Forms.Button()
         Me.SettingsBtn = New System.Windows.Forms.Button()
-        Me.Button5 = New System.Windows.Forms.Button()
+        Me.AboutBtn = New System.Windows.Forms.Button()
         Me.ExitBtn = New System.Windows.Forms.Button()
         Me.BodyTxt = New System.Windows.Forms.TextBox()
         Me.ToTxt = New System.Windows.Forms.TextBox()
@@ -144,22 +144,22 @@ Partial Class VMail
         Me.SettingsBtn.Text = "settings"
         Me.SettingsBtn.UseVisualStyleBackColor = False
         '
-        'Button5
+        'AboutBtn
         '
-        Me.Button5.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Button5.BackColor = System.Drawing.Color.Transparent
-        Me.Button5.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.Button5.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Black
-        Me.Button5.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
-        Me.Button5.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button5.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button5.ForeColor = System.Drawing.Color.White
-        Me.Button5.Location = New System.Drawing.Point(680, 259)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(100, 50)
-        Me.Button5.TabIndex = 7
-        Me.Button5.Text = "about"
-        Me.Button5.UseVisualStyleBackColor = False
+        Me.AboutBtn.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.AboutBtn.BackColor = System.Drawing.Color.Transparent
+        Me.AboutBtn.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.AboutBtn.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Black
+        Me.AboutBtn.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
+        Me.AboutBtn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.AboutBtn.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AboutBtn.ForeColor = System.Drawing.Color.White
+        Me.AboutBtn.Location = New System.Drawing.Point(680, 259)
+        Me.AboutBtn.Name = "AboutBtn"
+        Me.AboutBtn.Size = New System.Drawing.Size(100, 50)
+        Me.AboutBtn.TabIndex = 7
+        Me.AboutBtn.Text = "about"
+        Me.AboutBtn.UseVisualStyleBackColor = False
         '
         'ExitBtn
         '
@@ -227,7 +227,7 @@ Partial Class VMail
         Me.Controls.Add(Me.BodyTxt)
         Me.Controls.Add(Me.ToTxt)
         Me.Controls.Add(Me.ExitBtn)
-        Me.Controls.Add(Me.Button5)
+        Me.Controls.Add(Me.AboutBtn)
         Me.Controls.Add(Me.SettingsBtn)
         Me.Controls.Add(Me.ClearBtn)
         Me.Controls.Add(Me.PlayBtn)
@@ -253,7 +253,7 @@ Partial Class VMail
     Friend WithEvents PlayBtn As System.Windows.Forms.Button
     Friend WithEvents ClearBtn As System.Windows.Forms.Button
     Friend WithEvents SettingsBtn As System.Windows.Forms.Button
-    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents AboutBtn As System.Windows.Forms.Button
     Friend WithEvents ExitBtn As System.Windows.Forms.Button
     Friend WithEvents BodyTxt As System.Windows.Forms.TextBox
     Friend WithEvents ToTxt As System.Windows.Forms.TextBox

@@ -22,7 +22,7 @@ Public Class FormTests
     <Fact>
     Sub AboutShowsTheVersion()
         Using form = Shown()
-            Assert.StartsWith("VMail 2.0.1.", Click(form.Button5))
+            Assert.StartsWith("VMail 2.0.1.", Click(form.AboutBtn))
         End Using
     End Sub
 
