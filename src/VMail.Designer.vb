@@ -24,8 +24,8 @@ Partial Class VMail
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(VMail))
-        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
-        Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.RecordTimer = New System.Windows.Forms.Timer(Me.components)
+        Me.CountdownTimer = New System.Windows.Forms.Timer(Me.components)
         Me.TimerLbl = New System.Windows.Forms.Label()
         Me.SendBtn = New System.Windows.Forms.Button()
         Me.RecBtn = New System.Windows.Forms.Button()
@@ -39,13 +39,13 @@ Partial Class VMail
         Me.Label1 = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
-        'Timer1
+        'RecordTimer
         '
-        Me.Timer1.Interval = 9000
+        Me.RecordTimer.Interval = 9000
         '
-        'Timer2
+        'CountdownTimer
         '
-        Me.Timer2.Interval = 1000
+        Me.CountdownTimer.Interval = 1000
         '
         'TimerLbl
         '
@@ -245,8 +245,8 @@ Partial Class VMail
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents RecordTimer As System.Windows.Forms.Timer
+    Friend WithEvents CountdownTimer As System.Windows.Forms.Timer
     Friend WithEvents TimerLbl As System.Windows.Forms.Label
     Friend WithEvents SendBtn As System.Windows.Forms.Button
     Friend WithEvents RecBtn As System.Windows.Forms.Button
