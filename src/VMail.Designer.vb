@@ -36,7 +36,7 @@ Partial Class VMail
         Me.ExitBtn = New System.Windows.Forms.Button()
         Me.BodyTxt = New System.Windows.Forms.TextBox()
         Me.ToTxt = New System.Windows.Forms.TextBox()
-        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TimerCaptionLbl = New System.Windows.Forms.Label()
         Me.SuspendLayout()
         '
         'RecordTimer
@@ -202,17 +202,17 @@ Partial Class VMail
         Me.ToTxt.TabIndex = 0
         Me.ToTxt.Text = "send to address"
         '
-        'Label1
+        'TimerCaptionLbl
         '
-        Me.Label1.AutoSize = True
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.White
-        Me.Label1.Location = New System.Drawing.Point(703, 375)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(59, 25)
-        Me.Label1.TabIndex = 9
-        Me.Label1.Text = "timer"
+        Me.TimerCaptionLbl.AutoSize = True
+        Me.TimerCaptionLbl.BackColor = System.Drawing.Color.Transparent
+        Me.TimerCaptionLbl.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TimerCaptionLbl.ForeColor = System.Drawing.Color.White
+        Me.TimerCaptionLbl.Location = New System.Drawing.Point(703, 375)
+        Me.TimerCaptionLbl.Name = "TimerCaptionLbl"
+        Me.TimerCaptionLbl.Size = New System.Drawing.Size(59, 25)
+        Me.TimerCaptionLbl.TabIndex = 9
+        Me.TimerCaptionLbl.Text = "timer"
         '
         'VMail
         '
@@ -223,7 +223,7 @@ Partial Class VMail
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(800, 581)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TimerCaptionLbl)
         Me.Controls.Add(Me.BodyTxt)
         Me.Controls.Add(Me.ToTxt)
         Me.Controls.Add(Me.ExitBtn)
@@ -257,6 +257,6 @@ Partial Class VMail
     Friend WithEvents ExitBtn As System.Windows.Forms.Button
     Friend WithEvents BodyTxt As System.Windows.Forms.TextBox
     Friend WithEvents ToTxt As System.Windows.Forms.TextBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TimerCaptionLbl As System.Windows.Forms.Label
 
 End Class
